@@ -39,10 +39,10 @@ Public Class FormDriver
                                          Application.DoEvents()
                                      Loop
                                      steps()
-                                     Form.Close()
-                                     answerer.Stop()
                                  Catch ex As Exception
                                      failure = ex
+                                 Finally
+                                     Form.Close()
                                  End Try
                              End Sub)
         ui.SetApartmentState(ApartmentState.STA)
@@ -53,7 +53,7 @@ Public Class FormDriver
 
     Private Sub AnswerPrompt(sender As Object, e As EventArgs)
         For Each prompt As Form In Application.OpenForms
-            If prompt Is Form OrElse Not prompt.Visible Then Continue For
+            If TypeOf prompt Is frmFSD OrElse Not prompt.Visible Then Continue For
             Prompts.Add(prompt.Text)
             Dim answer As String = If(Answers.Count > 0, Answers.Dequeue(), "Cancel")
             If answer.Contains(Path.DirectorySeparatorChar) Then
