@@ -28,9 +28,9 @@ Public Class FormDriver
         File.WriteAllLines(IniFile, {"40", "30", fsFolder})
         Dim failure As Exception = Nothing
         Dim ui As New Thread(Sub()
+                                 Dim answerer As New Windows.Forms.Timer With {.Interval = 100}
                                  Try
                                      Form = New frmFSD
-                                     Dim answerer As New Windows.Forms.Timer With {.Interval = 100}
                                      AddHandler answerer.Tick, AddressOf AnswerPrompt
                                      answerer.Start()
                                      Form.Show()
@@ -42,6 +42,7 @@ Public Class FormDriver
                                  Catch ex As Exception
                                      failure = ex
                                  Finally
+                                     answerer.Dispose()
                                      Form.Close()
                                  End Try
                              End Sub)
