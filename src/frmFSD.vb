@@ -11,7 +11,7 @@ Public Class frmFSD
     ''' <summary>
     ''' Same order as the items in lstACFolders, so a list index is also an index here.
     ''' </summary>
-    Dim ACFolders() As String
+    Dim ACFolders() As String = {}
     ''' <summary>
     ''' Class-level loop variable shared by several For Each loops.
     ''' </summary>

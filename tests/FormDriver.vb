@@ -23,7 +23,7 @@ Public Class FormDriver
     End Function
 
     ''' <summary>Writes FSD.ini with top 40, left 30 and the folder, starts the form, waits for
-    ''' its start-up listing, runs the test's steps and closes the form.</summary>
+    ''' its start-up listing unless the folder is "", runs the test's steps and closes the form.</summary>
     Public Sub Run(fsFolder As String, steps As Action)
         File.WriteAllLines(IniFile, {"40", "30", fsFolder})
         Dim failure As Exception = Nothing
@@ -34,7 +34,7 @@ Public Class FormDriver
                                      AddHandler answerer.Tick, AddressOf AnswerPrompt
                                      answerer.Start()
                                      Form.Show()
-                                     Dim deadline As Date = Now.AddSeconds(10)
+                                     Dim deadline As Date = Now.AddSeconds(If(fsFolder = "", 0, 10))
                                      Do Until Form.lblStatus.Text.StartsWith("Aircraft Folders") Or Now > deadline
                                          Application.DoEvents()
                                      Loop

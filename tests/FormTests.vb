@@ -77,6 +77,8 @@ Public Class FormTests
         Driver.Run(sim, Sub() Driver.Form.cmdRestorecfg.PerformClick())
         Assert.Equal("backup", File.ReadAllText(Cfg(sim, "Alpha")))
         Assert.Equal(OneLivery, File.ReadAllText(Cfg(sim, "Bravo")))
+        ' On a first run no aircraft folder has been listed yet.
+        Driver.Run("", Sub() Driver.Form.cmdRestorecfg.PerformClick())
     End Sub
 
     Private Shared Function CountLines(file As String, text As String) As Integer
@@ -99,6 +101,7 @@ Public Class FormTests
         Assert.Equal(0, CountLines(Cfg(sim, "Alpha"), "visual_damage=1"))
         Assert.Equal(1, CountLines(Cfg(sim, "Bravo"), "visual_damage=0"))
         Assert.Empty(Driver.Prompts)
+        Driver.Run("", Sub() Driver.Form.cmdEnableDamage.PerformClick())
     End Sub
 
     <Fact>
