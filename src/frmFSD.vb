@@ -240,7 +240,8 @@ Err:
 
     Private Sub txtACConfig_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtACConfig.TextChanged
         ' This also fires when a file is loaded, which is why LoadlstCfgVE hides the button again.
-        cmdSaveChanges.Visible = True
+        ' With no file loaded or after Clear the label is empty, so there is nothing to save to.
+        cmdSaveChanges.Visible = lblCurrentcfg.Text <> ""
     End Sub
 
     Private Sub frmFSD_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing

@@ -170,6 +170,8 @@ Public Class FormTests
                             Driver.Form.cmdClear.PerformClick()
                             Assert.Equal("", Driver.Form.txtACConfig.Text)
                             Assert.Equal("", Driver.Form.lblCurrentcfg.Text)
+                            Driver.Form.txtACConfig.Text = "typed after Clear"
+                            Assert.False(Driver.Form.cmdSaveChanges.Visible)
                         End Sub)
         Assert.Equal("backup", File.ReadAllText(Cfg(sim, "Bravo", "aircraft.bak")))
     End Sub
