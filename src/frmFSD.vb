@@ -191,6 +191,9 @@ Err:
         If My.Computer.FileSystem.FileExists(ACFolders(lstACFolders.SelectedIndex) & "\aircraft.bak") Then
             PlzWait()
             My.Computer.FileSystem.CopyFile(ACFolders(lstACFolders.SelectedIndex) & "\aircraft.bak", ACFolders(lstACFolders.SelectedIndex) & "\aircraft.cfg", True)
+        ElseIf My.Computer.FileSystem.FileExists(ACFolders(lstACFolders.SelectedIndex) & "\aircraft.cfg") = False Then
+            MsgBox("Aircraft.cfg file for" & ControlChars.NewLine & ACFolders(lstACFolders.SelectedIndex) & ControlChars.NewLine & "was not found.", , "Config file error")
+            Exit Sub
         Else
             If MsgBox("No aircraft.bak file found for" & ControlChars.NewLine & My.Computer.FileSystem.GetName(ACFolders(lstACFolders.SelectedIndex)) & " aircraft." & ControlChars.NewLine & "Would you like to create one?", MsgBoxStyle.YesNo, "View backup Error") = MsgBoxResult.Yes Then
                 ' Only creates the backup. aircraft.cfg is left as it is.

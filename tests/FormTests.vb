@@ -128,7 +128,7 @@ Public Class FormTests
 
     <Fact>
     Public Sub MenuBackupAndRestoreOfTheSelectedAircraft()
-        Dim sim As String = FormDriver.MakeSim("Sim", "Aircraft", "Alpha", TwoLiveries, "Bravo", OneLivery)
+        Dim sim As String = FormDriver.MakeSim("Sim", "Aircraft", "Alpha", TwoLiveries, "Bravo", OneLivery, "Charlie", Nothing)
         File.WriteAllText(Cfg(sim, "Alpha", "aircraft.bak"), "old")
         Driver.Run(sim, Sub()
                             Driver.SelectAircraft("Alpha")
@@ -140,10 +140,13 @@ Public Class FormTests
                             Driver.SelectAircraft("Bravo")
                             Driver.Answers.Enqueue("No")
                             Driver.Form.RestorecfgFileToolStripMenuItem.PerformClick()
+                            Driver.SelectAircraft("Charlie")
+                            Driver.Answers.Enqueue("OK")
+                            Driver.Form.RestorecfgFileToolStripMenuItem.PerformClick()
                         End Sub)
         Assert.False(File.Exists(Cfg(sim, "Bravo", "aircraft.bak")))
         Assert.Equal(OneLivery, File.ReadAllText(Cfg(sim, "Bravo")))
-        Assert.Equal({"View backup Error"}, Driver.Prompts)
+        Assert.Equal({"View backup Error", "Config file error"}, Driver.Prompts)
     End Sub
 
     <Fact>
