@@ -202,7 +202,7 @@ Err:
                 Exit Sub
             End If
         End If
-        If lblCurrentcfg.Text <> "" And (InStr(LCase(ACFolders(lstACFolders.SelectedIndex) & "\aircraft.cfg"), LCase(lblCurrentcfg.Text)) <> 0) Then ViewcfgFileToolStripMenuItem_Click(sender, e)
+        If lblCurrentcfg.Text <> "" And LCase(ACFolders(lstACFolders.SelectedIndex) & "\aircraft.cfg") = LCase(ACConfig) Then ViewcfgFileToolStripMenuItem_Click(sender, e)
         Done()
     End Sub
 
@@ -286,8 +286,8 @@ Err:
 
         txtACConfig.Text = CfgFileText
         cmdClear.Visible = True
-        ' Holds "folder\file". EnableDamage, DisableDamage and the restore menu look for this as a
-        ' substring of a full path to decide whether to reload the editor.
+        ' Holds "folder\file". While it is set, EnableDamage, DisableDamage and the restore menu
+        ' reload the editor when the file they change is ACConfig.
         lblCurrentcfg.Text = My.Computer.FileSystem.GetName(My.Computer.FileSystem.GetParentPath(ACfile)) & "\" & My.Computer.FileSystem.GetName(ACfile)
         ACConfig = ACfile
         ' Setting Text above fires TextChanged, which shows Save. Hiding it afterwards keeps a
@@ -382,7 +382,7 @@ Err:
         FileClose(1)
         ' Reloads the editor when the rewritten file is the one on show, so unsaved edits there
         ' are replaced.
-        If lblCurrentcfg.Text <> "" And (InStr(LCase(ConfigFile), LCase(lblCurrentcfg.Text)) <> 0) Then LoadlstCfgVE(ConfigFile)
+        If lblCurrentcfg.Text <> "" And LCase(ConfigFile) = LCase(ACConfig) Then LoadlstCfgVE(ConfigFile)
     End Sub
 
     Sub DisableDamage(ByVal ConfigFile As String)
@@ -404,7 +404,7 @@ Err:
             Print(1, lstCfgTmp.Items(ListIndex) & ControlChars.NewLine)
         Next
         FileClose(1)
-        If lblCurrentcfg.Text <> "" And (InStr(LCase(ConfigFile), LCase(lblCurrentcfg.Text)) <> 0) Then LoadlstCfgVE(ConfigFile)
+        If lblCurrentcfg.Text <> "" And LCase(ConfigFile) = LCase(ACConfig) Then LoadlstCfgVE(ConfigFile)
     End Sub
 
     Sub WaitFor(ByVal Delay As Double)
