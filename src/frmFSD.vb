@@ -282,9 +282,7 @@ Err:
 
     Sub LoadlstCfgVE(ByVal ACfile As String)
  
-        Dim CfgFileText As String = My.Computer.FileSystem.ReadAllText(ACfile)
-
-        txtACConfig.Text = CfgFileText
+        txtACConfig.Text = My.Computer.FileSystem.ReadAllText(ACfile)
         cmdClear.Visible = True
         ' Holds "folder\file". While it is set, EnableDamage, DisableDamage and the restore menu
         ' reload the editor when the file they change is ACConfig.
