@@ -262,8 +262,8 @@ Err:
             FileOpen(1, IniFile, OpenMode.Input, OpenAccess.Read, OpenShare.Default)
             ' Line order is top, left, folder, matching SaveIni. Val turns a non-numeric line into
             ' 0.
-            If EOF(1) = False Then FSDTop = CInt(Val(LineInput(1)))
-            If EOF(1) = False Then FSDLeft = CInt(Val(LineInput(1)))
+            If EOF(1) = False Then FSDTop = Val(LineInput(1))
+            If EOF(1) = False Then FSDLeft = Val(LineInput(1))
             If EOF(1) = False Then FSFolder = LineInput(1)
             FileClose(1)
         End If
@@ -300,14 +300,14 @@ Err:
         PlzWait()
         ' UBound + 1 is the folder count, which is 0 for an empty folder because UBound of an
         ' empty array is -1.
-        lblStatus.Text = "Aircrafts Found: " & CStr(UBound(ACFolders) + 1) & ControlChars.NewLine & "Liverlies: " & ACCount
+        lblStatus.Text = "Aircrafts Found: " & (UBound(ACFolders) + 1) & ControlChars.NewLine & "Liverlies: " & ACCount
         lstACFolders.Items.Clear()
         For Each SubFolder In ACFolders
             lstACFolders.Items.Add(My.Computer.FileSystem.GetName(SubFolder))
             GetLiverlies(SubFolder)
         Next
         Done()
-        lblStatus.Text = "Aircraft Folders: " & CStr(UBound(ACFolders) + 1) & ControlChars.NewLine & "Aircrafts Found: " & ACCount
+        lblStatus.Text = "Aircraft Folders: " & (UBound(ACFolders) + 1) & ControlChars.NewLine & "Aircrafts Found: " & ACCount
     End Sub
 
     Sub GetLiverlies(ByVal AC As String)
@@ -320,7 +320,7 @@ Err:
                 ' [fltsim.1] adds 2.
                 If InStr(LCase(LineInput(2)), "[fltsim.") <> 0 Then
                     ACCount += 1
-                    lblStatus.Text = "Aircraft Folders: " & CStr(UBound(ACFolders) + 1) & ControlChars.NewLine & "Aircrafts Found: " & ACCount
+                    lblStatus.Text = "Aircraft Folders: " & (UBound(ACFolders) + 1) & ControlChars.NewLine & "Aircrafts Found: " & ACCount
                 End If
             Loop
             FileClose(2)
